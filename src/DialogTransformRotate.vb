@@ -1,0 +1,30 @@
+Public Class DialogTransformRotate
+    Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
+        Dim trans As Tcoords
+        ' Divide by degrees per radian (180/pi): 90 becomes about 1.5708. The spin boxes limit
+        ' input to -180..180, so each angle stays within -pi..pi.
+        trans.X = Convert.ToDouble(NumericUpDownX.Value) / 57.29577951308232
+        trans.Y = Convert.ToDouble(NumericUpDownY.Value) / 57.29577951308232
+        trans.Z = Convert.ToDouble(NumericUpDownZ.Value) / 57.29577951308232
+
+        ' Only the Absolute buttons are read; unchecked means relative.
+        Form1.Rtm1.Rotate(Form1.selectedNode.Tag, _
+            trans, _
+            RadioButtonAbsolutePivot.Checked, _
+            RadioButtonAbsoluteAxis.Checked, _
+            Form1.rtmLinking, _
+            Form1.Disp_Rtm1FrameList.SelectedIndices)
+
+        Call SaveRtm(Form1.Rtm1, False)
+        Me.DialogResult = Windows.Forms.DialogResult.OK
+        Me.Close()
+    End Sub
+    Private Sub Cancel_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cancel_Button.Click
+        Me.DialogResult = Windows.Forms.DialogResult.Cancel
+        Me.Close()
+    End Sub
+    Private Sub DialogTransformRotate_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+        RadioButtonRelativePivot.Checked = True
+        RadioButtonRelativeAxis.Checked = True
+    End Sub
+End Class

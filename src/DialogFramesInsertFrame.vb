@@ -74,7 +74,7 @@ Public Class DialogFramesInsertFrame
         If Me.CheckBox_UpdateFrameTime.Checked Then
             Me.ListBox_rtm1.Items.Clear()
             For i = 0 To Form1.Rtm3.FrameCount - 1
-                If i = sel2 Then
+                If i = sel1 Then
                     Me.ListBox_rtm1.Items.Add("Rtm2 : " + CStr(i) + " : " & Form1.Rtm3.Frames(i).Time)
                 Else
                     Me.ListBox_rtm1.Items.Add("Rtm1 : " + CStr(i) + " : " & Form1.Rtm3.Frames(i).Time)

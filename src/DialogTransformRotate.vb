@@ -1,6 +1,6 @@
 Public Class DialogTransformRotate
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
-        Dim trans As Tcoords
+        Dim trans As New Tcoords
         ' Divide by degrees per radian (180/pi): 90 becomes about 1.5708. The spin boxes limit
         ' input to -180..180, so each angle stays within -pi..pi.
         trans.X = Convert.ToDouble(NumericUpDownX.Value) / 57.29577951308232

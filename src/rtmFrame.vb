@@ -203,8 +203,8 @@ Public Class rtmFrame
         ' A root has no parent, so both parent transforms are set to null before the relative
         ' copy.
         If Componentnode.parent Is Nothing Then
-            OldParentTransform.SetNull()
-            CopiedParentTransform.SetNull()
+            OldParentTransform.Init()
+            CopiedParentTransform.Init()
         Else
             Dim ParentComponentName As String = Componentnode.parent.ComponentName
             OldParentTransform.SetTransform(GetTransform(ParentComponentName))
@@ -360,7 +360,7 @@ Public Class rtmFrame
             relativePivot.SetCoords(componentnode.pivot)
             If AbsoluteAxis = True Then
                 'rotates on the absolute axis aligned for the pivot
-                relativePivot.Multiply(GetTransform(componentnode.parent.ComponentName))
+                relativePivot.SetCoords(GetPivot(ComponentName, Linking))
                 MoveToAnchor.SetTranslation(relativePivot)
                 relativePivot.invert()
                 MoveToOrigin.SetTranslation(relativePivot)
@@ -410,8 +410,8 @@ Public Class rtmFrame
 
             'renitialise les matrices
             If componentParentnode.parent Is Nothing Then
-                ParentTransform1.SetNull()
-                ParentTransform2.SetNull()
+                ParentTransform1.Init()
+                ParentTransform2.Init()
             Else
                 ParentTransform1.SetTransform(Frame1.GetTransform(componentParentnode.parent.ComponentName))
                 ParentTransform2.SetTransform(Frame2.GetTransform(componentParentnode.parent.ComponentName))

@@ -122,6 +122,15 @@ Public Class RtmTests
     End Sub
 
     <Fact>
+    Public Sub GeneratedFrameComesAfterTheChosenOneAtTheMidTime()
+        Dim Anim As rtm = NewRtm({0, 0.5, 1})
+        Anim.GenerateFrame(1, NewLinking().Profiles(0))
+        AssertTimes({0, 0.5, 0.75, 1}, Anim)
+        Assert.Equal(1.0F, SourceFrame(Anim, 2))
+        Assert.Equal(2.0F, SourceFrame(Anim, 3))
+    End Sub
+
+    <Fact>
     Public Sub TotalMoveAppliedThenCancelledGivesTheAnimBack()
         Dim Anim As rtm = NewRtm({0, 0.5, 1})
         Dim Linking As LinkProfiles = NewLinking()
@@ -192,6 +201,10 @@ Public Class RtmTests
         Anim.CopyComponentMove("arm", Reference.Frames(2), Profile, True, {1})
         Assert.Equal(8.0F, Anim.GetTransform("arm", 1).Transform(2, 3), 4)
         Assert.Equal(3.0F, Anim.GetTransform("hand", 1).Transform(2, 3), 4)
+        ' a root copies the reference move as it is
+        Anim.CopyComponentMove("root", Reference.Frames(2), Profile, False, {0})
+        Assert.Equal(2.5F, Anim.GetTransform("root", 0).Transform(0, 3), 4)
+        Assert.Equal(6.0F, Anim.GetTransform("root", 0).Transform(2, 3), 4)
     End Sub
 
     <Fact>

@@ -36,6 +36,12 @@ Public Class DialogComponentsJobManager
         Form1.DisplayRtm1Info()
         Form1.DisplayLinkingProfile()
         DisplayComponents()
+        ' A reference anim that no longer has Rtm1's components is unloaded.
+        If Not Form1.Rtm2 Is Nothing AndAlso Not Form1.Rtm1.SameComponents(Form1.Rtm2.ComponentNameList) Then
+            Form1.Rtm2 = Nothing
+            Form1.DisplayRtm2Info()
+            Form1.RefreshEnabledActions()
+        End If
     End Sub
 
     Private Sub Button_Add_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Add.Click

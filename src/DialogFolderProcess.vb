@@ -44,6 +44,11 @@ Public Class DialogFolderProcess
         If Process = "ReCenter" Then
             Dim PassedOver As Integer
             Dim Recentered As Integer = ReCenterFolder(Disp_Folder.Text, Form1.rtmLinkings, PassedOver)
+            ' Rtm1's file was recentered on disk: Rtm1 is centered the same way, so that the next save keeps it.
+            If GetDirectory(Form1.Rtm1.FileName) = Disp_Folder.Text Then
+                Form1.Rtm1.Center(Form1.rtmLinkings, New Tcoords)
+                Form1.DisplayRtm1Info()
+            End If
             MsgBox(Recentered & " anim(s) recentered" & vbCr & PassedOver & " anim(s) passed over: their components do not match the linking")
         End If
         Me.DialogResult = Windows.Forms.DialogResult.OK

@@ -240,6 +240,7 @@ Public Class Form1
         'unload rtm2 if not compatible
         MsgBox("reference anim does not match the animation to process" & vbCr & "please open a reference animation that matches")
         CloseRtm2()
+        Rtm2 = Nothing
         DisplayRtm2Info()
       End If
     End If
@@ -283,6 +284,9 @@ Public Class Form1
     Else
       MsgBox("Error: this animation cannot be used as reference" & vbCr & "as it does not use the same component list as rtm1", MsgBoxStyle.Exclamation)
 
+      Rtm2 = Nothing
+      DisplayRtm2Info()
+      RefreshEnabledActions()
     End If
     ' The last folder is remembered even when the reference anim is rejected.
     RtmInitialDir = GetDirectory(OpenFileDialog2.FileName)

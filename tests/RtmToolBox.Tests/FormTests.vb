@@ -179,6 +179,23 @@ Public Class FormTests
     End Sub
 
     <Fact>
+    Public Sub JobManagerUnloadsAReferenceThatNoLongerMatches()
+        Dim Main As Form1 = MainFormWithAnim()
+        Main.OpenFileDialog2.FileName = Main.Rtm1.FileName
+        RunHandler(Main, "OpenFileDialog2_FileOk", New ComponentModel.CancelEventArgs())
+        Using Dialog As New DialogComponentsJobManager
+            Dialog.Show()
+            Dialog.ListBox_Components.SelectedItem = "hand"
+            Dialog.TextBox_Name.Text = "palm"
+            Dialog.Button_Rename.PerformClick()
+        End Using
+        Assert.Null(Main.Rtm2)
+        Assert.Empty(Main.Disp_Rtm2FrameList.Items)
+        Assert.False(Main.FramesMergeAnimsToolStripMenuItem.Enabled)
+        Assert.False(Main.ContextMenuTreeViewCopyMove.Enabled)
+    End Sub
+
+    <Fact>
     Public Sub LinkingManagerSavesANewProfileFileThatIsFoundNextTime()
         Dim Main As Form1 = MainFormWithAnim()
         IO.File.Delete(Main.appPath & "/robot.linking")

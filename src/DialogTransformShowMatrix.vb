@@ -17,7 +17,8 @@ Public Class DialogTransformShowMatrix
     Public Sub SaveDataGridToMatrix()
         For i As Integer = 0 To 2
             For j As Integer = 0 To 3
-                matrix.Transform(i, j) = DataGridView1.Item(i, j).Value
+                ' A cell left empty or holding no number keeps the matrix value.
+                If IsNumeric(DataGridView1.Item(i, j).Value) Then matrix.Transform(i, j) = DataGridView1.Item(i, j).Value
             Next
         Next
     End Sub

@@ -168,6 +168,8 @@ Public Class Form1
 
           SaveRtm(Rtm1, True)
           Rtm1 = Nothing
+          DisplayRtm1Info()
+          RefreshEnabledActions()
         End If
       End If
     End If
@@ -184,6 +186,8 @@ Public Class Form1
 
           SaveRtm(Rtm2, True)
           Rtm2 = Nothing
+          DisplayRtm2Info()
+          RefreshEnabledActions()
         End If
 
 
@@ -377,11 +381,9 @@ Public Class Form1
   End Sub
 
   Private Sub InsertdeleteToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FramesInsertdeleteToolStripMenuItem.Click
-    If Not (Rtm2 Is Nothing) Then
-      ' Only a warning: the insert dialog still opens.
-      If Not (Rtm1.TotalMove.IsNull And Rtm2.TotalMove.IsNull) Then
-        MsgBox("Warning: One or both anim(s) use Total Move. please cancel it before attempting to insert a frame", MsgBoxStyle.Exclamation)
-      End If
+    ' Only a warning: the insert dialog still opens.
+    If Not (Rtm1.TotalMove.IsNull And (Rtm2 Is Nothing OrElse Rtm2.TotalMove.IsNull)) Then
+      MsgBox("Warning: One or both anim(s) use Total Move. please cancel it before attempting to insert a frame", MsgBoxStyle.Exclamation)
     End If
     DialogFramesInsertFrame.ShowDialog()
   End Sub
@@ -496,7 +498,7 @@ Public Class Form1
   End Sub
 
   Private Sub ContextMenuTreeViewTranslator_Click(sender As Object, e As EventArgs) Handles ContextMenuTreeViewTranslator.Click
-    DialogTreeViewTranslateName.ShowDialog()
+    If Not selectedNode Is Nothing Then DialogTreeViewTranslateName.ShowDialog()
   End Sub
 
   Private Sub ContextMenuTreeViewTransformMatrix_Click(sender As Object, e As EventArgs) Handles ContextMenuTreeViewTransformMatrix.Click
@@ -533,21 +535,25 @@ Public Class Form1
   End Sub
 
   Private Sub ContextMenuTreeViewReset_Click(sender As Object, e As EventArgs) Handles ContextMenuTreeViewReset.Click
+    If selectedNode Is Nothing Then Exit Sub
     Dim Resp = MsgBox("Reset child components ?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question)
     Dim children As Boolean = (Resp = vbYes)
-    ' The node Tag carries the component name. A node must have been clicked, since selectedNode
-    ' is read without a check.
+    ' The node Tag carries the component name.
     Dim ComponentName = CType(selectedNode.Tag, String)
     Rtm1.ResetComponent(ComponentName, rtmLinking, children, Disp_Rtm1FrameList.SelectedIndices)
     SaveRtm(Rtm1, False)
   End Sub
 
   Private Sub ContextMenuTreeViewCopyMove_Click(sender As Object, e As EventArgs) Handles ContextMenuTreeViewCopyMove.Click
+    If selectedNode Is Nothing Then Exit Sub
+    ' The reference frame is taken from Rtm2 at Rtm1's selected index, so Rtm2 needs that frame.
+    If Disp_Rtm1FrameList.SelectedIndex < 0 Or Disp_Rtm1FrameList.SelectedIndex >= Rtm2.FrameCount Then
+      MsgBox("Please select a frame of Rtm1 that Rtm2 also has", MsgBoxStyle.Exclamation)
+      Exit Sub
+    End If
     Dim Resp = MsgBox("Copy moves of child components ?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question)
     Dim children As Boolean = (Resp = vbYes)
     Dim ComponentName = CType(selectedNode.Tag, String)
-    ' The reference frame is taken from Rtm2 at Rtm1's selected index, so Rtm2 needs at least that
-    ' many frames.
     Rtm1.CopyComponentMove(ComponentName, Rtm2.Frames(Disp_Rtm1FrameList.SelectedIndex), rtmLinking, children, Disp_Rtm1FrameList.SelectedIndices)
     SaveRtm(Rtm1, False)
   End Sub
@@ -557,6 +563,7 @@ Public Class Form1
   End Sub
 
   Private Sub ContextMenuTreeViewCancelTranslation_Click(sender As Object, e As EventArgs) Handles ContextMenuTreeViewCancelTranslation.Click
+    If selectedNode Is Nothing Then Exit Sub
     Dim Resp = MsgBox("Cancel translations of child components ?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question)
     Dim children As Boolean = (Resp = vbYes)
     Rtm1.CancelTranslation(CStr(selectedNode.Tag), rtmLinking, children, Disp_Rtm1FrameList.SelectedIndices)

@@ -288,7 +288,7 @@ Public Class matrix3d
             For j = 0 To 1
                 For k = 0 To 1
                     If Math.Abs(Math.Round(LY(j) * 1000)) = Math.Abs(Math.Round(LZ(k) * 1000)) Then
-                        Lneg(i) = LZ(j)
+                        Lneg(i) = LY(j)
                     End If
                 Next
             Next
@@ -307,7 +307,7 @@ Public Class matrix3d
             For j = 0 To 1
                 For k = 0 To 1
                     If Math.Abs(Math.Round(Lpos2(j) * 1000)) = Math.Abs(Math.Round(LX2(k) * 1000)) Then
-                        LY2(i) = LX2(j)
+                        LY2(i) = Lpos2(j)
                     End If
                 Next
             Next

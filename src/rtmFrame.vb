@@ -68,8 +68,8 @@ Public Class rtmFrame
         Dim index As Integer = 0
         Dim test As Boolean = False
         ' This is a linear search on the exact name, and the first match wins if names repeat.
-        ' When nothing matches, a message box is shown and the returned index equals Moves.Length,
-        ' so callers that index Moves need the name to exist.
+        ' When nothing matches, a message box is shown and -1 is returned, so callers that index
+        ' Moves need the name to exist.
         While (index < Moves.Length) And (test = False)
             If Moves(index).ComponentName = componentName Then
                 test = True
@@ -77,7 +77,10 @@ Public Class rtmFrame
                 index = index + 1
             End If
         End While
-        If test = False Then MsgBox("Error Class rtmFrame.selectComponent : " & componentName & " not found")
+        If test = False Then
+            MsgBox("Error Class rtmFrame.selectComponent : " & componentName & " not found")
+            index = -1
+        End If
         Return index
     End Function
     Sub SortMoves(ByVal Compnames() As String)
@@ -251,15 +254,18 @@ Public Class rtmFrame
         MoveTrans.Z = CurrentPivot.Z - LinkedComponentPivot.Z
         Dim MoveRot As New Tcoords
         MoveRot.SetCoords(GetTransform(ComponentName).GetRotation)
-        GetTransform(ComponentName).SetTranslation(MoveTrans)
+        ' Rotate negates its angles (see SetRotation), so the angles read back are inverted first.
+        MoveRot.invert()
+        Dim MoveTransform As New matrix3d
+        MoveTransform.SetTranslation(MoveTrans)
+        ' The children follow this step and then Rotate's, so they take the whole change once.
+        ApplyRelativeTransform(ComponentName, OldTransform, MoveTransform, Linking)
         Rotate(ComponentName, MoveRot, False, True, Linking)
 
         If ComponentNode.children IsNot Nothing Then
             For i = 0 To ComponentNode.children.Length - 1 Step 1
                 If CancelChildrenTranslation = True Then
                     CancelTranslation(ComponentNode.children(i).ComponentName, Linking, True)
-                Else
-                    ApplyRelativeTransform(ComponentNode.children(i).ComponentName, OldTransform, GetTransform(ComponentName), Linking)
                 End If
             Next
         End If
@@ -435,10 +441,13 @@ Public Class rtmFrame
                 translation1.SetCoords(transform1.GetTranslation())
                 translation2.SetCoords(transform2.GetTranslation())
 
-                ' SetAverage gives the midpoint, and rotationFrame then becomes the half-way
-                ' change from rotation1. For example, rotation1.X 0.2 and rotation2.X 0.6 average
-                ' to 0.4, giving a change of 0.2.
+                ' SetAverage gives the midpoint, and each of the three then becomes the half-way
+                ' change from frame 1: for example, rotation1.X 0.2 and rotation2.X 0.6 average
+                ' to 0.4, giving a change of 0.2; scale1.X 1 and scale2.X 3 give a factor of 2.
                 scaleFrame.SetAverage(scale1, scale2)
+                scaleFrame.X = (scaleFrame.X / scale1.X)
+                scaleFrame.Y = (scaleFrame.Y / scale1.Y)
+                scaleFrame.Z = (scaleFrame.Z / scale1.Z)
                 rotationFrame.SetAverage(rotation1, rotation2)
                 rotationFrame.X = (rotationFrame.X - rotation1.X)
                 rotationFrame.Y = (rotationFrame.Y - rotation1.Y)
@@ -451,10 +460,18 @@ Public Class rtmFrame
                 rot1y = rotationFrame.Y / Math.PI * 180
                 rot1z = rotationFrame.Z / Math.PI * 180
                 translationFrame.SetAverage(translation1, translation2)
+                translationFrame.X = (translationFrame.X - translation1.X)
+                translationFrame.Y = (translationFrame.Y - translation1.Y)
+                translationFrame.Z = (translationFrame.Z - translation1.Z)
 
-                ' The change is applied to this frame's current transform about the component's
-                ' own pivot, and children follow through ApplyRelativeTransform.
+                ' The changes are applied to this frame's current transform, the rotation and the
+                ' scale about the component's own pivot, and children follow through
+                ' ApplyRelativeTransform. Rotate negates its angles (see SetRotation), so the
+                ' rotation read back by GetRotation is inverted first.
+                rotationFrame.invert()
                 Rotate(Moves(i).ComponentName, rotationFrame, False, True, Linking)
+                ReScale(Moves(i).ComponentName, scaleFrame, False, True, Linking)
+                Translate(Moves(i).ComponentName, translationFrame, True, Linking)
 
             End If
         Next

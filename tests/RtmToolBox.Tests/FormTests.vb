@@ -93,6 +93,24 @@ Public Class FormTests
     End Sub
 
     <Fact>
+    Public Sub MatrixDialogSavesTheEditedCellsAndKeepsUnreadableOnes()
+        Dim Main As Form1 = SelectArmOnFrames0And2()
+        Using Dialog As New DialogTransformShowMatrix
+            Dialog.Show()
+            Dialog.DataGridView1.Item(0, 3).Value = "x"
+            Dialog.DataGridView1.Item(1, 3).Value = Nothing
+            Dialog.DataGridView1.Item(2, 3).Value = "4"
+            RunHandler(Dialog, "DataGridView1_CellEndEdit", New DataGridViewCellEventArgs(2, 3))
+            Dialog.Button_save.PerformClick()
+        End Using
+        ' on frame 0 the arm, at (0.5, 1, 0), moves to Z 4 and the hand follows it
+        Assert.Equal(0.5F, Main.Rtm1.GetTransform("arm", 0).Transform(0, 3), 4)
+        Assert.Equal(1.0F, Main.Rtm1.GetTransform("arm", 0).Transform(1, 3), 4)
+        Assert.Equal(4.0F, Main.Rtm1.GetTransform("arm", 0).Transform(2, 3), 4)
+        Assert.Equal(4.0F, Main.Rtm1.GetTransform("hand", 0).Transform(2, 3), 4)
+    End Sub
+
+    <Fact>
     Public Sub InsertDialogMarksTheInsertedFrameAndCancelKeepsRtm1()
         Dim Main As Form1 = MainFormWithAnim()
         Main.Rtm1.PlayTime = 2

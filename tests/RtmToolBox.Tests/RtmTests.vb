@@ -124,10 +124,49 @@ Public Class RtmTests
     <Fact>
     Public Sub GeneratedFrameComesAfterTheChosenOneAtTheMidTime()
         Dim Anim As rtm = NewRtm({0, 0.5, 1})
+        ' root goes from (1.5, 0, 3) to (2.5, 0, 6), its X scale from 1 to 3
+        Anim.GetTransform("root", 2).Transform(0, 0) = 3
         Anim.GenerateFrame(1, NewLinking().Profiles(0))
         AssertTimes({0, 0.5, 0.75, 1}, Anim)
-        Assert.Equal(1.0F, SourceFrame(Anim, 2))
+        Assert.Equal(1.5F, SourceFrame(Anim, 2), 4)
+        Assert.Equal(4.5F, Anim.GetTransform("root", 2).Transform(2, 3), 4)
+        Assert.Equal(2.0F, Anim.GetTransform("root", 2).GetScale().X, 4)
         Assert.Equal(2.0F, SourceFrame(Anim, 3))
+        ' the hand turns by 0.6 about Z from frame 0 to frame 1, and so by half as much up to the new frame
+        Anim = NewRtm({0, 1})
+        Dim Profile As LinkProfile = NewLinking().Profiles(0)
+        Anim.Rotate("hand", New Tcoords With {.Z = 0.6F}, False, False, Profile, {1})
+        Anim.GenerateFrame(0, Profile)
+        Assert.Equal(-0.3F, Anim.GetTransform("hand", 1).GetRotation().Z, 4)
+    End Sub
+
+    <Fact>
+    Public Sub CancelledTranslationKeepsTheRotationAndCarriesTheChildren()
+        Dim Anim As rtm = NewRtm({0, 1})
+        Dim Profile As LinkProfile = NewLinking().Profiles(0)
+        ' the arm sits 1 above its pivot on root; it is turned about Z on both frames
+        Anim.Rotate("arm", New Tcoords With {.Z = -0.5F}, False, False, Profile, {0, 1})
+        Dim Relative As matrix3d = Anim.GetTransform("arm", 0).GetInvert()
+        Relative.Multiply(Anim.GetTransform("hand", 0))
+        Anim.CancelTranslation("arm", Profile, False, {0})
+        Dim Pivot As Tcoords = Point(Anim.GetTransform("arm", 0), 1, 0, 0)
+        Assert.Equal(1.5F, Pivot.X, 4)
+        Assert.Equal(0.0F, Pivot.Y, 4)
+        Assert.Equal(0.5F, Anim.GetTransform("arm", 0).GetRotation().Z, 4)
+        Dim After As matrix3d = Anim.GetTransform("arm", 0).GetInvert()
+        After.Multiply(Anim.GetTransform("hand", 0))
+        For i As Integer = 0 To 2
+            For j As Integer = 0 To 3
+                Assert.Equal(Relative.Transform(i, j), After.Transform(i, j), 4)
+            Next
+        Next
+        ' with the children's translation cancelled too, the hand keeps the arm's rotation
+        Anim.CancelTranslation("arm", Profile, True, {1})
+        Assert.Equal(0.5F, Anim.GetTransform("hand", 1).GetRotation().Z, 4)
+        Pivot = Point(Anim.GetTransform("hand", 1), 2, 0, 0)
+        Dim ArmPoint As Tcoords = Point(Anim.GetTransform("arm", 1), 2, 0, 0)
+        Assert.Equal(ArmPoint.X, Pivot.X, 4)
+        Assert.Equal(ArmPoint.Y, Pivot.Y, 4)
     End Sub
 
     <Fact>

@@ -41,6 +41,17 @@ Public Class SupportTests
     End Sub
 
     <Fact>
+    Public Sub RotationReadsBackTheAnglesThatSetRotationNegated()
+        For Each Angle As Single In {0.3F, -0.3F, 2.0F, -2.0F}
+            Dim Transform As New matrix3d
+            Transform.SetRotation(New Tcoords With {.X = Angle})
+            Assert.Equal(-Angle, Transform.GetRotation().X, 4)
+            Transform.SetRotation(New Tcoords With {.Z = Angle})
+            Assert.Equal(-Angle, Transform.GetRotation().Z, 4)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub ComponentListsMatchInAnyOrderOnly()
         Assert.True(Functions.ComponentListsMatches({"a", "b", "c"}, {"c", "a", "b"}))
         Assert.False(Functions.ComponentListsMatches({"a", "b", "c"}, {"a", "b", "d"}))

@@ -16,7 +16,7 @@ Public Class DialogFramesInsertFrame
         Me.Close()
     End Sub
 
-    Private Sub Dialog1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub DialogFramesInsertFrame_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim i As Integer
         Dim timeupdate As Boolean
 

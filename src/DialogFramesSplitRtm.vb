@@ -1,5 +1,5 @@
 Public Class DialogFramesSplitRtm
-    Private Sub Dialog9_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub DialogFramesSplitRtm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.ListBox_rtm1.Items.Clear()
         For k = 0 To Form1.Rtm1.FrameCount - 1
             Me.ListBox_rtm1.Items.Add("Rtm1 : " & k & " : " & Form1.Rtm1.Frames(k).Time)

@@ -1,5 +1,3 @@
-Imports Rtm3D
-
 Public Class DialogTransformRescale
     Private Sub OK_Button_Click(sender As Object, e As EventArgs) Handles OK_Button.Click
 

@@ -28,7 +28,7 @@ Public Class DialogTransformShowMatrix
         SaveRtm(Form1.Rtm1, False)
     End Sub
 
-    Private Sub Dialog2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub DialogTransformShowMatrix_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Button_save.Enabled = False
         Dim name As String = Translate(Form1.selectedNode.Tag)
         ' The raw tag is shown in parentheses only when Translate returns a different name.
@@ -56,7 +56,7 @@ Public Class DialogTransformShowMatrix
         LoadMatrixToDataGrid()
     End Sub
 
-    Private Sub DialogShowMatrix_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub DialogTransformShowMatrix_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         If Button_save.Enabled Then
             Dim mb As Object
             mb = MsgBox("Transform matrix has been modified. Would you like to save it ?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo)

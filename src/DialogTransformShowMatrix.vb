@@ -58,9 +58,7 @@ Public Class DialogTransformShowMatrix
 
     Private Sub DialogTransformShowMatrix_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         If Button_save.Enabled Then
-            Dim mb As Object
-            mb = MsgBox("Transform matrix has been modified. Would you like to save it ?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo)
-            If (mb = MsgBoxResult.Yes) Then
+            If MsgBox("Transform matrix has been modified. Would you like to save it ?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 applyToRtm()
             End If
         End If

@@ -18,7 +18,7 @@ Public Class Form1
 
   Private TranslatorOn As Boolean = True
   Public LinkingProfilesDir As String = ""
-  Public ConponentJobsDir As String = ""
+  Public ComponentJobsDir As String = ""
   Public AutoSave As Boolean = True
 #Region "Update UI"
 
@@ -200,7 +200,7 @@ Public Class Form1
     ' Falls back to the startup folder when no last folder is stored.
     RtmInitialDir = ini.ReadString("general", "rtmLastdir", appPath)
     LinkingProfilesDir = ini.ReadString("general", "linkingprofilesdir", "")
-    ConponentJobsDir = ini.ReadString("general", "componentjobsdir", "")
+    ComponentJobsDir = ini.ReadString("general", "componentjobsdir", "")
     AutoSave = ini.ReadBoolean("general", "autosaveRtm", True)
     CheckBox_AutoSave.Checked = AutoSave
   End Sub
@@ -230,8 +230,7 @@ Public Class Form1
     Rtm1.FileName = OpenFileDialog1.FileName
     Rtm1.ReadFromRtm()
     ' Reverses the millisecond storage (1250 becomes 1.25); a file with no entry gets 0.
-    Dim PT1 As Single = CSng(iniPtime.ReadLong("Playtime", Rtm1.FileName, 0) / 1000)
-    Rtm1.PlayTime = PT1
+    Rtm1.PlayTime = iniPtime.ReadLong("Playtime", Rtm1.FileName, 0) / 1000
 
     'update linkings from rtm1 components
     rtmLinkings = New LinkProfiles()
@@ -280,8 +279,7 @@ Public Class Form1
     ' Rtm1 is read without a check; the Rtm2 open actions are enabled only when Rtm1 is loaded.
     If Rtm1.SameComponents(Rtm2.ComponentNameList) Then
       ' The stored play time is applied only when the component lists match.
-      Dim PT2 As Single = CSng(iniPtime.ReadLong("Playtime", Rtm2.FileName, 0) / 1000)
-      Rtm2.PlayTime = PT2
+      Rtm2.PlayTime = iniPtime.ReadLong("Playtime", Rtm2.FileName, 0) / 1000
       RefreshEnabledActions()
       DisplayRtm2Info()
       Disp_RtmFullPath.Text = "Rtm2: " & Rtm2.FileName
@@ -344,9 +342,7 @@ Public Class Form1
   Private Sub SaveRtm1AsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SaveRtm1AsToolStripMenuItem.Click
     SaveFileDialog1.InitialDirectory = GetDirectory(Rtm1.FileName)
     SaveFileDialog1.FileName = Rtm1.FileName
-    Dim res As Object = SaveFileDialog1.ShowDialog()
-    ' DialogResult.OK and MsgBoxResult.Ok are both 1, so this comparison tests for OK.
-    If res = MsgBoxResult.Ok Then
+    If SaveFileDialog1.ShowDialog() = DialogResult.OK Then
       Rtm1.FileName = SaveFileDialog1.FileName
       Rtm1.WriteToRtm()
       SavePlayTimeToIni(Rtm1)
@@ -357,9 +353,7 @@ Public Class Form1
   Private Sub SaveRtm2AsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SaveRtm2AsToolStripMenuItem.Click
     SaveFileDialog1.InitialDirectory = GetDirectory(Rtm2.FileName)
     SaveFileDialog1.FileName = Rtm2.FileName
-    Dim res As Object = SaveFileDialog1.ShowDialog()
-
-    If res = MsgBoxResult.Ok Then
+    If SaveFileDialog1.ShowDialog() = DialogResult.OK Then
       Rtm2.FileName = SaveFileDialog1.FileName
       Rtm2.WriteToRtm()
       SavePlayTimeToIni(Rtm2)

@@ -3,9 +3,9 @@ Public Class DialogTransformRotate
         Dim trans As New Tcoords
         ' Divide by degrees per radian (180/pi): 90 becomes about 1.5708. The spin boxes limit
         ' input to -180..180, so each angle stays within -pi..pi.
-        trans.X = Convert.ToDouble(NumericUpDownX.Value) / 57.29577951308232
-        trans.Y = Convert.ToDouble(NumericUpDownY.Value) / 57.29577951308232
-        trans.Z = Convert.ToDouble(NumericUpDownZ.Value) / 57.29577951308232
+        trans.X = NumericUpDownX.Value / (180 / Math.PI)
+        trans.Y = NumericUpDownY.Value / (180 / Math.PI)
+        trans.Z = NumericUpDownZ.Value / (180 / Math.PI)
 
         ' Only the Absolute buttons are read; unchecked means relative.
         Form1.Rtm1.Rotate(Form1.selectedNode.Tag, _

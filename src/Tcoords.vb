@@ -32,8 +32,7 @@ Public Class Tcoords
     ''' read the original X.
     ''' </summary>
     Public Sub Multiply(ByVal matrix As matrix3d)
-        Dim tmp(2, 3) As Single
-        tmp = matrix.Transform
+        Dim tmp(,) As Single = matrix.Transform
         Dim x, y, z As Single
         x = Me.X * tmp(0, 0) + Me.Y * tmp(0, 1) + Me.Z * tmp(0, 2) + tmp(0, 3)
         y = Me.X * tmp(1, 0) + Me.Y * tmp(1, 1) + Me.Z * tmp(1, 2) + tmp(1, 3)

@@ -55,16 +55,15 @@ Public Class rtmFrameMove
     End Sub
 
     ''' <summary>
-    ''' Result is NewMove × OldMove⁻¹ × old transform. The old transform is copied to tmp first
-    ''' because SetTransform overwrites it. OldMove is left unchanged.
+    ''' Result is NewMove × OldMove⁻¹ × old transform. The old transform is copied to OldTransform
+    ''' first because SetTransform overwrites it. OldMove is left unchanged.
     ''' </summary>
     Public Sub ApplyRelativeTransform(ByVal OldMove As matrix3d, ByVal NewMove As matrix3d)
-        Dim tmp As matrix3d
-        tmp = New matrix3d
-        tmp.SetTransform(Me.Transform)
+        Dim OldTransform As New matrix3d
+        OldTransform.SetTransform(Me.Transform)
         Me.Transform.SetTransform(NewMove)
         Me.Transform.Multiply(OldMove.GetInvert())
-        Me.Transform.Multiply(tmp)
+        Me.Transform.Multiply(OldTransform)
     End Sub
 
 End Class
@@ -107,12 +106,9 @@ Public Class matrix3d
     ''' </summary>
     Public Sub Multiply(ByVal Mat As matrix3d)
         Dim i, j As Integer
-        Dim tmp1(2, 3), tmp2(2, 3), tmp3(2, 3) As Single
-
-        ' Arrays are references, so these lines only alias the operands. The arrays made in the
-        ' Dim are discarded.
-        tmp2 = Mat.Transform
-        tmp3 = Me.Transform
+        Dim tmp1(2, 3) As Single
+        Dim tmp2(,) As Single = Mat.Transform
+        Dim tmp3(,) As Single = Me.Transform
 
         For i = 0 To 2
             For j = 0 To 2
@@ -260,54 +256,54 @@ Public Class matrix3d
     ''' smallest total of absolute angles is returned.
     ''' </summary>
     Public Function GetRotation() As Tcoords
-        Dim minVal As Object
-        Dim LVal As Single
+        Dim MinTotal As Single
+        Dim Total As Single
         Dim i, j, k As Integer
         Dim TotalRot As New Tcoords
-        Dim LX As New Tcoords
-        LX.SetCoords(Me.GetScale)
-        Dim Lpos(1) As Single
+        Dim Scale As New Tcoords
+        Scale.SetCoords(Me.GetScale)
+        Dim AngleY(1) As Single
         ' Row 2 is divided by the Z scale first, so scaling does not distort the sine.
-        Lpos(0) = -1.0# * Math.Asin(Me.Transform(2, 0) / LX.Z)
-        If Lpos(0) >= 0 Then
-            Lpos(1) = Math.PI - Lpos(0)
+        AngleY(0) = -1.0# * Math.Asin(Me.Transform(2, 0) / Scale.Z)
+        If AngleY(0) >= 0 Then
+            AngleY(1) = Math.PI - AngleY(0)
         Else
-            Lpos(1) = -Math.PI - Lpos(0)
+            AngleY(1) = -Math.PI - AngleY(0)
         End If
 
-        Dim Lneg(1), LY(1), LZ(1) As Single
+        Dim AngleX(1), XFromSin(1), XFromCos(1) As Single
         For i = 0 To 1
-            LY(0) = Math.Asin(Me.Transform(2, 1) / LX.Z / Math.Cos(Lpos(i)))
-            If LY(0) >= 0 Then
-                LY(1) = Math.PI - LY(0)
+            XFromSin(0) = Math.Asin(Me.Transform(2, 1) / Scale.Z / Math.Cos(AngleY(i)))
+            If XFromSin(0) >= 0 Then
+                XFromSin(1) = Math.PI - XFromSin(0)
             Else
-                LY(1) = -Math.PI - LY(0)
+                XFromSin(1) = -Math.PI - XFromSin(0)
             End If
-            LZ(0) = Math.Acos(Me.Transform(2, 2) / LX.Z / Math.Cos(Lpos(i)))
-            LZ(1) = -1 * LZ(0)
+            XFromCos(0) = Math.Acos(Me.Transform(2, 2) / Scale.Z / Math.Cos(AngleY(i)))
+            XFromCos(1) = -1 * XFromCos(0)
             For j = 0 To 1
                 For k = 0 To 1
-                    If Math.Abs(Math.Round(LY(j) * 1000)) = Math.Abs(Math.Round(LZ(k) * 1000)) Then
-                        Lneg(i) = LY(j)
+                    If Math.Abs(Math.Round(XFromSin(j) * 1000)) = Math.Abs(Math.Round(XFromCos(k) * 1000)) Then
+                        AngleX(i) = XFromSin(j)
                     End If
                 Next
             Next
         Next
 
-        Dim LY2(1), Lpos2(1), LX2(1) As Single
+        Dim AngleZ(1), ZFromSin(1), ZFromCos(1) As Single
         For i = 0 To 1
-            Lpos2(0) = Math.Asin(Me.Transform(1, 0) / LX.Y / Math.Cos(Lpos(i)))
-            If Lpos2(0) >= 0 Then
-                Lpos2(1) = Math.PI - Lpos2(0)
+            ZFromSin(0) = Math.Asin(Me.Transform(1, 0) / Scale.Y / Math.Cos(AngleY(i)))
+            If ZFromSin(0) >= 0 Then
+                ZFromSin(1) = Math.PI - ZFromSin(0)
             Else
-                Lpos2(1) = -Math.PI - Lpos2(0)
+                ZFromSin(1) = -Math.PI - ZFromSin(0)
             End If
-            LX2(0) = Math.Acos(Me.Transform(0, 0) / LX.X / Math.Cos(Lpos(i)))
-            LX2(1) = -1 * LX2(0)
+            ZFromCos(0) = Math.Acos(Me.Transform(0, 0) / Scale.X / Math.Cos(AngleY(i)))
+            ZFromCos(1) = -1 * ZFromCos(0)
             For j = 0 To 1
                 For k = 0 To 1
-                    If Math.Abs(Math.Round(Lpos2(j) * 1000)) = Math.Abs(Math.Round(LX2(k) * 1000)) Then
-                        LY2(i) = Lpos2(j)
+                    If Math.Abs(Math.Round(ZFromSin(j) * 1000)) = Math.Abs(Math.Round(ZFromCos(k) * 1000)) Then
+                        AngleZ(i) = ZFromSin(j)
                     End If
                 Next
             Next
@@ -315,14 +311,14 @@ Public Class matrix3d
 
         ' Every candidate angle lies within ±π, so any sum stays below 99999 and the first branch
         ' always sets TotalRot. On a tie the first branch wins.
-        minVal = 99999
+        MinTotal = 99999
         For i = 0 To 1
-            LVal = Math.Abs(Lneg(i)) + Math.Abs(Lpos(i)) + Math.Abs(LY2(i))
-            If LVal < minVal Then
-                minVal = LVal
-                TotalRot.X = Lneg(i)
-                TotalRot.Y = Lpos(i)
-                TotalRot.Z = LY2(i)
+            Total = Math.Abs(AngleX(i)) + Math.Abs(AngleY(i)) + Math.Abs(AngleZ(i))
+            If Total < MinTotal Then
+                MinTotal = Total
+                TotalRot.X = AngleX(i)
+                TotalRot.Y = AngleY(i)
+                TotalRot.Z = AngleZ(i)
             End If
         Next
 

@@ -18,8 +18,7 @@ Public Class DialogTransformEstimate
 
         tmp.SetTransform(Form1.Rtm1.GetTransform(selectedComponent, selectedMatrixIndex))
 
-        Dim ComponentNode As New LinkNode
-        ComponentNode = Form1.rtmLinking.GetComponentNode(selectedComponent)
+        Dim ComponentNode As LinkNode = Form1.rtmLinking.GetComponentNode(selectedComponent)
 
         Dim ComponentPivotCoords As New Tcoords
         Dim ComponentRelativePivotCoords As New Tcoords

@@ -55,7 +55,6 @@ Public Class rtmFrame
     End Sub
     Function Get2Doffset(ByVal Linking As LinkProfiles) As Tcoords
         'returns the offset between the first moves transORigin and the transORigin of the moves in the given frame
-        Dim Offset As New Tcoords
         Dim RefName As String
         Dim index As Integer
         RefName = Linking.CenterOn
@@ -124,8 +123,7 @@ Public Class rtmFrame
     Function GetPivot(ByVal ComponentName As String, ByVal Linking As LinkProfile) As Tcoords
         'gets the real world pivot of a component in the transorigin of his parent
         'this transORigin is independant from the restpose considering that a linked component's parent has all his transorm informations in the RTM
-        Dim componentnode As New LinkNode
-        componentnode = Linking.GetComponentNode(ComponentName)
+        Dim componentnode As LinkNode = Linking.GetComponentNode(ComponentName)
         Dim pivot As New Tcoords
         pivot.SetCoords(componentnode.pivot)
         Dim Transform As New matrix3d
@@ -152,8 +150,7 @@ Public Class rtmFrame
     End Function
     Sub ApplyRelativeTransform(ByVal componentName As String, ByVal OldMove As matrix3d, ByVal NewMove As matrix3d, ByVal Linking As LinkProfile)
         'applies the transformation from OldMove to NewMove and applies this same transformation for all children of the component
-        Dim componentNode As New LinkNode
-        componentNode = Linking.GetComponentNode(componentName)
+        Dim componentNode As LinkNode = Linking.GetComponentNode(componentName)
         'apply relative transformation
         Dim index As Integer = SelectComponent(componentName)
         ' Every descendant gets the same OldMove to NewMove change, so the subtree moves rigidly.
@@ -176,18 +173,17 @@ Public Class rtmFrame
         OldTransform.SetTransform(GetTransform(ComponentName))
         Dim ParentTransform As New matrix3d
         ParentTransform.Init()
-        Dim ComponentNode As New LinkNode
+        Dim ParentNode As LinkNode
         Dim Index As Integer
         Index = Linking.GetComponentIndex(ComponentName)
-        ComponentNode = Linking.Links(Index).parent
-        If ComponentNode IsNot Nothing Then ParentTransform.SetTransform(GetTransform(ComponentNode.ComponentName))
+        ParentNode = Linking.Links(Index).parent
+        If ParentNode IsNot Nothing Then ParentTransform.SetTransform(GetTransform(ParentNode.ComponentName))
         ' The whole subtree follows the component first. Then, with ResetChildren, each child is
         ' reset onto its parent's new transform, top-down.
         ApplyRelativeTransform(ComponentName, OldTransform, ParentTransform, Linking)
         'apply for all children
         If ResetChildren = True Then
-            Dim currentNode As New LinkNode
-            currentNode = Linking.GetComponentNode(ComponentName)
+            Dim currentNode As LinkNode = Linking.GetComponentNode(ComponentName)
             If currentNode.children IsNot Nothing Then
                 For i = 0 To currentNode.children.Length - 1 Step 1
                     ResetComponent(currentNode.children(i).ComponentName, Linking, True)
@@ -201,8 +197,7 @@ Public Class rtmFrame
         Dim CopiedParentTransform As New matrix3d
         Dim OldTransform As New matrix3d
         Dim CopiedTransform As New matrix3d
-        Dim Componentnode As New LinkNode
-        Componentnode = Linking.GetComponentNode(ComponentName)
+        Dim Componentnode As LinkNode = Linking.GetComponentNode(ComponentName)
         ' A root has no parent, so both parent transforms are set to null before the relative
         ' copy.
         If Componentnode.parent Is Nothing Then
@@ -219,17 +214,16 @@ Public Class rtmFrame
         Moves(i).Copyrelative(OldParentTransform, CopiedParentTransform, CopiedTransform)
         'copy for all children
         If Componentnode.children IsNot Nothing Then
-            Dim OldTransform2 As New matrix3d
             ' This is read after Copyrelative, so it holds the component's new transform. Children
             ' that are not copied follow the change from OldTransform to this value.
-            OldTransform2 = GetTransform(ComponentName)
+            Dim NewTransform As matrix3d = GetTransform(ComponentName)
             Dim ChildName As String
             For i = 0 To Componentnode.children.Length - 1 Step 1
                 ChildName = Componentnode.children(i).ComponentName
                 If CopyChildren = True Then
                     CopyComponentMove(ChildName, CopiedFrame, Linking, True)
                 Else
-                    ApplyRelativeTransform(ChildName, OldTransform, OldTransform2, Linking)
+                    ApplyRelativeTransform(ChildName, OldTransform, NewTransform, Linking)
                 End If
             Next
         End If
@@ -243,8 +237,7 @@ Public Class rtmFrame
         Dim CurrentPivot As New Tcoords
         CurrentPivot.SetCoords(GetPivot(ComponentName, Linking))
         Dim LinkedComponentPivot As New Tcoords
-        Dim ComponentNode As New LinkNode
-        ComponentNode = Linking.GetComponentNode(ComponentName)
+        Dim ComponentNode As LinkNode = Linking.GetComponentNode(ComponentName)
         LinkedComponentPivot.SetCoords(ComponentNode.pivot)
         Dim MoveTrans As New Tcoords
         ' The offset is the current pivot minus the linked rest pivot. For example, (5,2,0) minus
@@ -287,8 +280,7 @@ Public Class rtmFrame
             NewTransform.Multiply(MoveTransform)
         End If
         SetTransform(ComponentName, NewTransform)
-        Dim Componentnode As New LinkNode
-        Componentnode = Linking.GetComponentNode(ComponentName)
+        Dim Componentnode As LinkNode = Linking.GetComponentNode(ComponentName)
         If Componentnode.children IsNot Nothing Then
             For i = 0 To Componentnode.children.Length - 1 Step 1
                 ' OldTransform was captured before SetTransform, so children receive exactly the
@@ -299,33 +291,31 @@ Public Class rtmFrame
     End Sub
     Sub ReScale(ByVal ComponentName As String, ByVal Coords As Tcoords, ByVal AbsoluteAxis As Boolean, ByVal RescaleChildren As Boolean, ByVal Linking As LinkProfile)
         'rescales a component either relatively to the pivot (AbsoluteAxis = False) or relatively to the parent bone - the translation offset point (AbsoluteAxis = True)
-        Dim Componentnode As New LinkNode
-        Componentnode = Linking.GetComponentNode(ComponentName)
+        Dim Componentnode As LinkNode = Linking.GetComponentNode(ComponentName)
         Dim ScaleTransform As New matrix3d
         Dim MoveToOrigin As New matrix3d
         Dim MoveToLinkedPivot As New matrix3d
         Dim NewTransform As New matrix3d
         Dim OldTransform As New matrix3d
-        Dim Neutral As New matrix3d
         ScaleTransform.SetScale(Coords)
         OldTransform.SetTransform(GetTransform(ComponentName))
         NewTransform.Init()
-        Dim MoveTransform As New Tcoords
-        MoveTransform.SetCoords(Componentnode.pivot)
-        ' MoveToOrigin translates by the pivot and MoveToLinkedPivot by its negation. Wrapping
+        Dim Pivot As New Tcoords
+        Pivot.SetCoords(Componentnode.pivot)
+        ' MoveToLinkedPivot translates by the pivot and MoveToOrigin by its negation. Wrapping
         ' ScaleTransform between them scales about the pivot instead of the origin. For pivot
         ' (1,0,0), the translations are (1,0,0) and (-1,0,0).
-        MoveToOrigin.SetTranslation(MoveTransform)
-        MoveTransform.invert()
-        MoveToLinkedPivot.SetTranslation(MoveTransform)
+        MoveToLinkedPivot.SetTranslation(Pivot)
+        Pivot.invert()
+        MoveToOrigin.SetTranslation(Pivot)
         If AbsoluteAxis = True Then
             NewTransform.Multiply(ScaleTransform)
             NewTransform.Multiply(OldTransform)
         Else
             NewTransform.SetTransform(OldTransform)
-            NewTransform.Multiply(MoveToOrigin)
-            NewTransform.Multiply(ScaleTransform)
             NewTransform.Multiply(MoveToLinkedPivot)
+            NewTransform.Multiply(ScaleTransform)
+            NewTransform.Multiply(MoveToOrigin)
         End If
         SetTransform(ComponentName, NewTransform)
         'rescale also for children
@@ -343,8 +333,7 @@ Public Class rtmFrame
         'rotates the component either along its own pivot (abolutePivot = false) or along the linked (CoM) pivot 
         'rotate in a relative axis (absoluteAxis = false) that is the component's own axis (NOT THE WORLD'S ONES)
 
-        Dim componentnode As New LinkNode
-        componentnode = Linking.GetComponentNode(ComponentName)
+        Dim componentnode As LinkNode = Linking.GetComponentNode(ComponentName)
 
         'get the transforms
         Dim Rotation As New matrix3d
@@ -362,7 +351,6 @@ Public Class rtmFrame
             newTransform.Multiply(OldTransform)
         Else
             'rotates around the relative anchors
-            relativePivot = New Tcoords
             relativePivot.SetCoords(componentnode.pivot)
             If AbsoluteAxis = True Then
                 'rotates on the absolute axis aligned for the pivot
@@ -404,23 +392,22 @@ Public Class rtmFrame
 
         Dim transform1, transform2 As New matrix3d
         Dim ParentTransform1, ParentTransform2 As New matrix3d
-        Dim componentParentnode As LinkNode
+        Dim componentNode As LinkNode
         Dim scale1, scale2, scaleFrame As New Tcoords
         Dim rotation1, rotation2, rotationFrame As New Tcoords
         Dim translation1, translation2, translationFrame As New Tcoords
-        componentParentnode = New LinkNode
 
         For i = 0 To Moves.Length - 1 Step 1
 
-            componentParentnode = Linking.GetComponentNode(Moves(i).ComponentName)
+            componentNode = Linking.GetComponentNode(Moves(i).ComponentName)
 
             'renitialise les matrices
-            If componentParentnode.parent Is Nothing Then
+            If componentNode.parent Is Nothing Then
                 ParentTransform1.Init()
                 ParentTransform2.Init()
             Else
-                ParentTransform1.SetTransform(Frame1.GetTransform(componentParentnode.parent.ComponentName))
-                ParentTransform2.SetTransform(Frame2.GetTransform(componentParentnode.parent.ComponentName))
+                ParentTransform1.SetTransform(Frame1.GetTransform(componentNode.parent.ComponentName))
+                ParentTransform2.SetTransform(Frame2.GetTransform(componentNode.parent.ComponentName))
                 ' The parent transforms are inverted so that each keyframe's transform is taken
                 ' relative to its parent, and the tween is built in the parent's space.
                 ParentTransform1.Invert()
@@ -452,13 +439,6 @@ Public Class rtmFrame
                 rotationFrame.X = (rotationFrame.X - rotation1.X)
                 rotationFrame.Y = (rotationFrame.Y - rotation1.Y)
                 rotationFrame.Z = (rotationFrame.Z - rotation1.Z)
-                Dim CompName As String = componentParentnode.ComponentName
-                Dim rot1x, rotfx, rot2x, rot1y, rot1z As Integer
-                rot1x = rotationFrame.X / Math.PI * 180
-                rotfx = rotation1.X / Math.PI * 180
-                rot2x = rotation2.X / Math.PI * 180
-                rot1y = rotationFrame.Y / Math.PI * 180
-                rot1z = rotationFrame.Z / Math.PI * 180
                 translationFrame.SetAverage(translation1, translation2)
                 translationFrame.X = (translationFrame.X - translation1.X)
                 translationFrame.Y = (translationFrame.Y - translation1.Y)

@@ -11,12 +11,12 @@ Public Class DialogTransformEstimate
     End Sub
 
     Private Sub DialogTransformEstimate_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim tmp As New matrix3d
+        Dim ComponentTransform As New matrix3d
         Dim selectedComponent As String = Form1.selectedNode.Tag
         ' A frame must be selected in the list, because SelectedIndices(0) throws when none is.
         Dim selectedMatrixIndex As Integer = Form1.Disp_Rtm1FrameList.SelectedIndices(0)
 
-        tmp.SetTransform(Form1.Rtm1.GetTransform(selectedComponent, selectedMatrixIndex))
+        ComponentTransform.SetTransform(Form1.Rtm1.GetTransform(selectedComponent, selectedMatrixIndex))
 
         Dim ComponentNode As LinkNode = Form1.rtmLinking.GetComponentNode(selectedComponent)
 
@@ -29,9 +29,9 @@ Public Class DialogTransformEstimate
         Dim TransfRotation As New Tcoords
         Dim TransfTranslation As New Tcoords
 
-        TransfScale.SetCoords(tmp.GetScale())
-        TransfRotation.SetCoords(tmp.GetRotation())
-        TransfTranslation.SetCoords(tmp.GetTranslation())
+        TransfScale.SetCoords(ComponentTransform.GetScale())
+        TransfRotation.SetCoords(ComponentTransform.GetRotation())
+        TransfTranslation.SetCoords(ComponentTransform.GetTranslation())
 
 
         ' Converts radians to degrees rounded to three decimals, e.g. 0.5 rad gives 28.648. Value

@@ -130,9 +130,8 @@ Public Class Form1
 
   Public Sub DisplayLinkingProfile()
     Disp_ModelType.Text = rtmLinkings.ModelType
-    Dim Le = rtmLinkings.Profiles.Length
     Disp_profiles.Items.Clear()
-    For i As Integer = 0 To Le - 1
+    For i As Integer = 0 To rtmLinkings.Profiles.Length - 1
       Disp_profiles.Items.Add(rtmLinkings.Profiles(i).ProfileName)
     Next i
     ' Also raises SelectedIndexChanged, which sets rtmLinking. The profile list must not be empty.

@@ -45,11 +45,7 @@ Public Class LinkProfiles
         Dim count, i As Integer
 
         IniPath = Linking.IniPath
-        If Linking.ini Is Nothing Then
-            Me.ini = Nothing
-        Else
-            Me.ini = Linking.ini
-        End If
+        Me.ini = Linking.ini
         CenterOn = Linking.CenterOn
 
         count = Linking.Components.Length
@@ -272,8 +268,8 @@ Public Class LinkProfiles
         Return Profiles(ProfileIndex).GetPivot(CompName)
     End Function
 
-    Public Sub SetPivot(ByVal ComName As String, ByVal NewPivot As Tcoords, ByVal ProfileIndex As Integer)
-        Profiles(ProfileIndex).SetPivot(ComName, NewPivot)
+    Public Sub SetPivot(ByVal CompName As String, ByVal NewPivot As Tcoords, ByVal ProfileIndex As Integer)
+        Profiles(ProfileIndex).SetPivot(CompName, NewPivot)
     End Sub
 
     Public Sub SetPivotAllProfiles(ByVal CompName As String, ByVal NewPivot As Tcoords)

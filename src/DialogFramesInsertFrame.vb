@@ -5,7 +5,7 @@ Public Class DialogFramesInsertFrame
         Functions.SaveRtm(Form1.Rtm1, False)
         Form1.SavePlayTimeToIni(Form1.Rtm1)
         If Me.CheckBox_UpdatePlayTime.Checked Then MsgBox("Rtm1 play time has been updated" +
-                              Chr(13) + "Please make a note of it for your config.cpp")
+                              vbCr + "Please make a note of it for your config.cpp")
         Form1.DisplayRtm1Info()
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()

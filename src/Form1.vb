@@ -1,4 +1,3 @@
-Imports System.Runtime.InteropServices
 Public Class Form1
 
 
@@ -149,8 +148,8 @@ Public Class Form1
       If (Not rtm.FileName = "") And (Not rtm.PlayTime = 0) Then
         ' Play time is stored as whole milliseconds, e.g. 1.25 s is written as 1250; digits past
         ' the third decimal are lost.
-        Dim k As Integer = CInt(rtm.PlayTime * 1000)
-        iniPtime.Write("Playtime", rtm.FileName, k)
+        Dim PlayTimeMs As Integer = CInt(rtm.PlayTime * 1000)
+        iniPtime.Write("Playtime", rtm.FileName, PlayTimeMs)
       End If
 
     End If

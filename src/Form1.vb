@@ -378,6 +378,7 @@ Public Class Form1
       MsgBox("Warning: One or both anim(s) use Total Move. please cancel it before attempting to insert a frame", MsgBoxStyle.Exclamation)
     End If
     DialogFramesInsertFrame.ShowDialog()
+    DialogFramesInsertFrame.Dispose()
   End Sub
 
   Private Sub MergeAnimsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FramesMergeAnimsToolStripMenuItem.Click

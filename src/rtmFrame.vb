@@ -59,7 +59,7 @@ Public Class rtmFrame
         Dim index As Integer
         RefName = Linking.CenterOn
         index = SelectComponent(RefName)
-        ' Linking.CenterOn must name a component present in this frame.
+        If index = -1 Then Return New Tcoords
         Return Moves(index).Get2dOffset
     End Function
     Function SelectComponent(ByVal componentName As String) As Integer
